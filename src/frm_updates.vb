@@ -162,7 +162,7 @@ Public Class frm_updates
         rta = Trim(registro.remember)
         If rta = "" Then
             credatos1.path = " "
-            credatos1.remember = "False"
+            credatos1.remember = CheckBox1.Checked
             FilePut(fichero, credatos1, 1)
         Else
 
