@@ -108,17 +108,17 @@ Public Class frm_updatesTests
               End Sub)
         versioType = "New"
         Dim target = Path.Combine(folder, "partial.exe")
+        Dim message As String = Nothing
         ShowDialog(Sub(dialog)
                        AnswerSaveDialog(target)
                        CType(Find(dialog, "Button4"), Button).PerformClick()
                        WaitFor(Function() Find(dialog, "lbl_counter").Text <> "" AndAlso File.Exists(target))
+                       Answer(Sub(form)
+                                  message = form.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(form)
+                                  form.Close()
+                              End Sub)
                        CType(Find(dialog, "Button5"), Button).PerformClick()
                    End Sub)
-        Dim message As String = Nothing
-        Answer(Sub(form)
-                   message = form.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(form)
-                   form.Close()
-               End Sub)
         WaitFor(Function() message IsNot Nothing AndAlso Not File.Exists(target))
         Assert.Equal("Download Canceled", message)
     End Sub
