@@ -98,7 +98,7 @@ Public Class frm_updates
         Dim percentage As Double = bytesIn / totalBytes * 100
         lbl_Total.Text = Math.Round(totalBytes / 1000000, 2) & " MB"
         lbl_counter.Text = Math.Round(bytesIn / 1000000, 2) & " MB"
-        ProgressBar1.Value = Int32.Parse(Math.Truncate(percentage).ToString())
+        If totalBytes > 0 Then ProgressBar1.Value = Int32.Parse(Math.Truncate(percentage).ToString())
         If downloadComplete = True Then
             sender.CancelAsync()
         End If
@@ -112,6 +112,9 @@ Public Class frm_updates
             MessageBox.Show("Download Canceled")
             Kill(savedFile)
             Dir(savedFile)
+        ElseIf e.Error IsNot Nothing Then
+            MessageBox.Show("Download Failed: " + e.Error.Message)
+            showPanel("New")
         Else
             Dim fichero As Integer
             fichero = FreeFile()
@@ -141,7 +144,8 @@ Public Class frm_updates
         Try
             Process.Start(savedFile)
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
+            Exit Sub
         End Try
         isInstallUpdate = True
         Me.Close()

@@ -87,6 +87,21 @@ Public Class frm_updatesTests
                    End Sub)
         Assert.Equal(target, savedFile)
         Assert.Equal(update, File.ReadAllBytes(target))
+        'A download that fails is reported and leaves the dialog, and the recorded path, as they were.
+        Serve(Sub(response) response.StatusCode = 404)
+        Dim message As String = Nothing
+        ShowDialog(Sub(dialog)
+                       AnswerSaveDialog(Path.Combine(folder, "failed.exe"))
+                       CType(Find(dialog, "Button4"), Button).PerformClick()
+                       Answer(Sub(form)
+                                  message = form.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(form)
+                                  form.Close()
+                              End Sub)
+                       WaitFor(Function() message IsNot Nothing)
+                       Assert.Contains("404", message)
+                       Assert.True(Find(dialog, "pn_newAvilable").Visible AndAlso Not Find(dialog, "pn_InstallVersion").Visible)
+                       dialog.Close()
+                   End Sub)
         Dim record As New registro
         Dim number = FreeFile()
         FileOpen(number, ArtsPath + "update.txt", OpenMode.Random, , , Len(record))
