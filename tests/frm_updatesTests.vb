@@ -93,10 +93,7 @@ Public Class frm_updatesTests
         ShowDialog(Sub(dialog)
                        AnswerSaveDialog(Path.Combine(folder, "failed.exe"))
                        CType(Find(dialog, "Button4"), Button).PerformClick()
-                       Answer(Sub(form)
-                                  message = form.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(form)
-                                  form.Close()
-                              End Sub)
+                       AnswerMessageBox(Sub(text) message = text)
                        WaitFor(Function() message IsNot Nothing)
                        Assert.Contains("404", message)
                        Assert.True(Find(dialog, "pn_newAvilable").Visible AndAlso Not Find(dialog, "pn_InstallVersion").Visible)
@@ -128,10 +125,7 @@ Public Class frm_updatesTests
                        AnswerSaveDialog(target)
                        CType(Find(dialog, "Button4"), Button).PerformClick()
                        WaitFor(Function() Find(dialog, "lbl_counter").Text <> "" AndAlso File.Exists(target))
-                       Answer(Sub(form)
-                                  message = form.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(form)
-                                  form.Close()
-                              End Sub)
+                       AnswerMessageBox(Sub(text) message = text)
                        CType(Find(dialog, "Button5"), Button).PerformClick()
                    End Sub)
         WaitFor(Function() message IsNot Nothing AndAlso Not File.Exists(target))
@@ -204,6 +198,14 @@ Public Class frm_updatesTests
                    Dim name = form.Controls.OfType(Of ComboBox)().FirstOrDefault(Function(box) box.Text = "MyProgram1.2.0.exe")
                    If name IsNot Nothing AndAlso target IsNot Nothing Then name.Text = target Else target = Nothing
                    form.Controls.OfType(Of Button)().First(Function(button) button.Text = If(target Is Nothing, "Cancel", "Save")).PerformClick()
+               End Sub)
+    End Sub
+
+    'Closes the next MessageBox that opens, and hands on its text.
+    Private Shared Sub AnswerMessageBox(read As Action(Of String))
+        Answer(Sub(form)
+                   read(form.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(form))
+                   form.Close()
                End Sub)
     End Sub
 
