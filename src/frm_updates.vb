@@ -4,7 +4,7 @@ Public Class frm_updates
     Dim urlToDownload As String
     Dim checkedFlag As Boolean
     Private Sub frm_updates_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Size = New Point(490, 270)
+        Size = New Size(490, 270)
         StartPosition = FormStartPosition.CenterParent
         Top = My.Computer.Screen.WorkingArea.Height \ 2 - Height \ 2
         Left = My.Computer.Screen.WorkingArea.Width \ 2 - Width \ 2
@@ -92,13 +92,13 @@ Public Class frm_updates
         End If
     End Sub
     Private Sub client_ProgressChanged(ByVal sender As Object, ByVal e As DownloadProgressChangedEventArgs)
-        Dim bytesIn As Double = Double.Parse(e.BytesReceived.ToString())
-        Dim totalBytes As Double = Double.Parse(e.TotalBytesToReceive.ToString())
+        Dim bytesIn As Double = e.BytesReceived
+        Dim totalBytes As Double = e.TotalBytesToReceive
 
         Dim percentage As Double = bytesIn / totalBytes * 100
         lbl_Total.Text = Math.Round(totalBytes / 1000000, 2) & " MB"
         lbl_counter.Text = Math.Round(bytesIn / 1000000, 2) & " MB"
-        If totalBytes > 0 Then ProgressBar1.Value = Int32.Parse(Math.Truncate(percentage).ToString())
+        If totalBytes > 0 Then ProgressBar1.Value = Math.Truncate(percentage)
         If downloadComplete = True Then
             sender.CancelAsync()
         End If
