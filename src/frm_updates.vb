@@ -18,11 +18,10 @@ Public Class frm_updates
         If versioType = "UpToDate" Then
             showPanel("UpToDate")
         End If
-        Dim dato As New registro
         Dim registro As New registro
         Dim fichero As Integer
         fichero = FreeFile()
-        FileOpen(fichero, ArtsPath + "update.txt", OpenMode.Random, , , Len(dato))
+        FileOpen(fichero, ArtsPath + "update.txt", OpenMode.Random, , , Len(registro))
         Seek(fichero, 1)
         FileGet(fichero, registro, 1)
         If "True" = Trim(registro.remember) Then
@@ -106,7 +105,6 @@ Public Class frm_updates
 
     Private Sub client_DownloadCompleted(ByVal sender As Object, ByVal e As AsyncCompletedEventArgs)
         Dim credatos As New registro
-        Dim credatos1 As New registro
         Dim dato As New registro
         If downloadComplete = True Then
             MessageBox.Show("Download Canceled")
@@ -118,7 +116,7 @@ Public Class frm_updates
         Else
             Dim fichero As Integer
             fichero = FreeFile()
-            FileOpen(fichero, ArtsPath + "update.txt", OpenMode.Random, , , Len(credatos1))
+            FileOpen(fichero, ArtsPath + "update.txt", OpenMode.Random, , , Len(credatos))
             Seek(fichero, 1)
             FileGet(fichero, credatos, 1)
             dato.path = savedFile
@@ -155,12 +153,11 @@ Public Class frm_updates
     Private Sub CheckBox1_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox1.CheckedChanged
         If checkedFlag = True Then Exit Sub
         Dim rta As String
-        Dim dato As New registro
         Dim registro As New registro
         Dim credatos1 As New registro
         Dim fichero As Integer
         fichero = FreeFile()
-        FileOpen(fichero, ArtsPath + "update.txt", OpenMode.Random, , , Len(dato))
+        FileOpen(fichero, ArtsPath + "update.txt", OpenMode.Random, , , Len(registro))
         Seek(fichero, 1)
         FileGet(fichero, registro, 1)
         rta = Trim(registro.remember)
