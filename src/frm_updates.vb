@@ -135,8 +135,8 @@ Public Class frm_updates
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         Dim processes() As Process = Process.GetProcessesByName("CorelDRW")
-        For Each ally As Process In processes
-            ally.Kill()
+        For Each runningProcess As Process In processes
+            runningProcess.Kill()
         Next
 
         Try
